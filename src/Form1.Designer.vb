@@ -32,6 +32,7 @@ Partial Class Form1
         Me.CleanWaterdatToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CleanTrainPathsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ОчисткаПутейСамолётовToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FullCleanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.PozitionTextbox = New System.Windows.Forms.TextBox()
@@ -118,7 +119,7 @@ Partial Class Form1
         'ToolStripDropDownButton1
         '
         Me.ToolStripDropDownButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CleanPathsimgToolStripMenuItem, Me.CleanWaterdatToolStripMenuItem, Me.CleanTrainPathsToolStripMenuItem, Me.ОчисткаПутейСамолётовToolStripMenuItem})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CleanPathsimgToolStripMenuItem, Me.CleanWaterdatToolStripMenuItem, Me.CleanTrainPathsToolStripMenuItem, Me.ОчисткаПутейСамолётовToolStripMenuItem, Me.FullCleanToolStripMenuItem})
         Me.ToolStripDropDownButton1.Image = CType(resources.GetObject("ToolStripDropDownButton1.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
@@ -148,6 +149,12 @@ Partial Class Form1
         Me.ОчисткаПутейСамолётовToolStripMenuItem.Name = "ОчисткаПутейСамолётовToolStripMenuItem"
         Me.ОчисткаПутейСамолётовToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.ОчисткаПутейСамолётовToolStripMenuItem.Text = "Clean Plane Path"
+        '
+        'FullCleanToolStripMenuItem
+        '
+        Me.FullCleanToolStripMenuItem.Name = "FullCleanToolStripMenuItem"
+        Me.FullCleanToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
+        Me.FullCleanToolStripMenuItem.Text = "Full clean"
         '
         'TabControl1
         '
@@ -619,5 +626,6 @@ Partial Class Form1
     Friend WithEvents CleanTrainPathsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ОчисткаПутейСамолётовToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents FullCleanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

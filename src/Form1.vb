@@ -204,38 +204,40 @@ Partial Public Class Form1
         If CleanTrainPathsToolStripMenuItem.Checked = True Then
             Form2.ListBox1.Items.Add("//////Clean: Delete file//////") '/////////////////////////////////////////////////////////////////log
             ' датники 
+            ' Every DeleteFile here names UICancelOption: Mono's overload without it deletes a
+            ' folder of that name instead of the file.
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\CableCar_northern.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\CableCar_southern.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\tracks3.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\TracksBronx.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\TracksBronx2.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\TracksBronxMission.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\TracksQueens.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\TracksQueens2.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             ProgressBarMC.Value = 65
             My.Computer.FileSystem.CopyFile(rootform.TextBox1.Text + "\EFLCCleanerfiles\Trainpaths\CableCar_northern.dat", _
                                             rootform.TextGamedirectory.Text + "\common\data\paths\CableCar_northern.dat")
@@ -260,7 +262,7 @@ Partial Public Class Form1
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                                         "\common\data\paths\TracksPlaneOnGround1.dat", _
                                                                             Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                                            Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                                            Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             ' Plane paths are replaced one file at a time, delete then copy, so each CopyFile
             ' finds its destination free.
             My.Computer.FileSystem.CopyFile(rootform.TextBox1.Text + "\EFLCCleanerfiles\самолётpaths\TracksPlaneOnGround1.dat", _
@@ -268,7 +270,7 @@ Partial Public Class Form1
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                                         "\common\data\paths\TracksPlaneOnGround2.dat", _
                                                                             Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
-                                                                            Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                                                                            Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             My.Computer.FileSystem.CopyFile(rootform.TextBox1.Text + "\EFLCCleanerfiles\самолётpaths\TracksPlaneOnGround2.dat", _
                                             rootform.TextGamedirectory.Text + "\common\data\paths\TracksPlaneOnGround2.dat")
         End If
@@ -374,6 +376,13 @@ Partial Public Class Form1
 
     End Sub
 
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+        ' The edited line keeps its tick, since Save writes only ticked lines.
+        Dim ticked As Boolean = Me.CheckedListBox1.GetItemChecked(PozitionTextbox.Text)
+        Me.CheckedListBox1.Items(PozitionTextbox.Text) = TextBoxgtadat.Text
+        Me.CheckedListBox1.SetItemChecked(PozitionTextbox.Text, ticked)
+    End Sub
+
     Private Sub TextBoxgtadat_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBoxgtadat.TextChanged
         ' Button1 and Button2 stay enabled only while the edit box has text, so an empty line is
         ' never inserted.
@@ -469,9 +478,8 @@ Partial Public Class Form1
             Loop
             readepisodes2.Close()
             ListBoxepisodes2.Items.Clear()
-            ' Windows paths ignore case, so TLAD here and TLaD in the save step name the same
-            ' folder.
-            Dim readepisodes As New StreamReader(rootform.TextGamedirectory.Text & "\TLAD\common\data\images.txt")
+            ' Spelled TLaD, as in the save step, for systems whose paths do not ignore case.
+            Dim readepisodes As New StreamReader(rootform.TextGamedirectory.Text & "\TLaD\common\data\images.txt")
             Do While readepisodes.Peek > -1
                 ListBoxepisodes2.Items.Add(readepisodes.ReadLine)
             Loop
@@ -573,6 +581,11 @@ Partial Public Class Form1
             ОчисткаПутейСамолётовToolStripMenuItem.Checked = True
         Else ОчисткаПутейСамолётовToolStripMenuItem.Checked = False
         End If
+    End Sub
+
+    Private Sub FullCleanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FullCleanToolStripMenuItem.Click
+        ' fullclean closes this form as it loads, and its "Go to editor" opens a fresh one.
+        fullclean.Show()
     End Sub
 
     Private Sub TabPage6_Click(sender As System.Object, e As System.EventArgs)

@@ -170,21 +170,23 @@ Public Class Startingform
                     MessageBox.Show("не найден \TBoGT\content.dat", "Map cleaner RAGE", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                     Me.Close()
                     Form1.Close()
+                    ' Loading stops here; going on would show a fresh, empty Form1.
+                    Exit Sub
                 End If
             End If
             '//////////////////////Start program:TLAD//////////////////////////////  
             Form2.ListBox1.Items.Add("//////Starting program:TLAD//////")
             If Selectepisode.ComboBox1.Text = "TLaD" Then
-                ' "\TLAD" here and "\TLaD" in TextBox5 name the same file, because Windows paths
-                ' ignore case.
-                If System.IO.File.Exists(rootform.TextGamedirectory.Text & "\TLAD\content.dat") = True Then
+                ' The folder is spelled "\TLaD" everywhere, as in TextBox5, since other systems'
+                ' paths do not ignore case.
+                If System.IO.File.Exists(rootform.TextGamedirectory.Text & "\TLaD\content.dat") = True Then
                     Label1.Text = "Get the file list"
                     Dim TLaDcontent As New StreamReader(rootform.TextBox5.Text)
                     Do While TLaDcontent.Peek() > -1
                         Form1.ListBox4.Items.Add(TLaDcontent.ReadLine)
                     Loop
                     TLaDcontent.Close()
-                    Dim TLaDimages As New StreamReader(rootform.TextGamedirectory.Text & "\TLAD\common\data\images.txt")
+                    Dim TLaDimages As New StreamReader(rootform.TextGamedirectory.Text & "\TLaD\common\data\images.txt")
                     Do While TLaDimages.Peek() > -1
                         Form1.ListBoxepisodes2.Items.Add(TLaDimages.ReadLine)
                     Loop
@@ -196,6 +198,7 @@ Public Class Startingform
                     MessageBox.Show("не найден \TLaD\content.dat", "Map cleaner RAGE", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                     Me.Close()
                     Form1.Close()
+                    Exit Sub
                 End If
             End If
             '/////////////////////////////////////////////////////////////////////////////////////////////////////
