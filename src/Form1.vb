@@ -204,8 +204,8 @@ Partial Public Class Form1
         If CleanTrainPathsToolStripMenuItem.Checked = True Then
             Form2.ListBox1.Items.Add("//////Clean: Delete file//////") '/////////////////////////////////////////////////////////////////log
             ' датники 
-            ' Every DeleteFile here names UICancelOption: Mono's overload without it deletes a
-            ' folder of that name instead of the file.
+            ' The train and plane DeleteFile calls name UICancelOption too: Mono's overload
+            ' without it deletes a folder of that name instead of the file.
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\paths\CableCar_northern.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _

@@ -32,6 +32,7 @@ Public Class rtaGlassEffect
     Public Property UseHandCursorOnTitle As Boolean = True
 
     Private WithEvents Target As Form
+    Private Frame As MARGINS
     Private Watcher As FormWatcher
 
     ' DwmIsCompositionEnabled is only called on Windows NT 6.0 or later, where dwmapi.dll exists.
@@ -55,15 +56,22 @@ Public Class rtaGlassEffect
     End Sub
 
     Public Sub SetGlassEffect(ByVal left As Integer, ByVal right As Integer, ByVal top As Integer, ByVal bottom As Integer)
-        Dim m As New MARGINS With {.Left = left, .Right = right, .Top = top, .Bottom = bottom}
-        DwmExtendFrameIntoClientArea(Target.Handle, m)
+        Frame = New MARGINS With {.Left = left, .Right = right, .Top = top, .Bottom = bottom}
+        DwmExtendFrameIntoClientArea(Target.Handle, Frame)
         Target.Invalidate()
     End Sub
 
-    ' Black is drawn as glass by the desktop window manager.
+    ' Black is drawn as glass by the desktop window manager; -1 margins make the whole area glass.
     Private Sub Target_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Target.Paint
-        e.Graphics.FillRectangle(Brushes.Black, 0, 0, Target.ClientSize.Width, TopBarSize)
-        e.Graphics.FillRectangle(Brushes.Black, 0, Target.ClientSize.Height - BottomBarSize, Target.ClientSize.Width, BottomBarSize)
+        Dim c As Rectangle = Target.ClientRectangle
+        If Frame.Left < 0 Then
+            e.Graphics.FillRectangle(Brushes.Black, c)
+        Else
+            e.Graphics.FillRectangle(Brushes.Black, 0, 0, c.Width, Frame.Top)
+            e.Graphics.FillRectangle(Brushes.Black, 0, c.Height - Frame.Bottom, c.Width, Frame.Bottom)
+            e.Graphics.FillRectangle(Brushes.Black, 0, 0, Frame.Left, c.Height)
+            e.Graphics.FillRectangle(Brushes.Black, c.Width - Frame.Right, 0, Frame.Right, c.Height)
+        End If
     End Sub
 
     Private Function OnBand(ByVal screenPoint As Point) As Boolean
