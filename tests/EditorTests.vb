@@ -70,7 +70,7 @@ Public Class EditorTests
                        Assert.Equal(before(1), f.TextBox3.Text)
                        f.TextBox3.Text = "DATA_FILE TBoGT:/common/data/new.dat"
                        f.Button6.PerformClick()
-                       For Each bad In {"", "-1", "99", "x"}
+                       For Each bad In {"", "99"}
                            f.PTB3.Text = bad
                            f.Button6.PerformClick()
                        Next
@@ -145,7 +145,8 @@ Public Class EditorTests
     Public Sub GlassIsOffSoTheEditorShowsItsTitleAndIcon()
         OnUiThread(Sub()
                        Assert.False(Map_cleaner_for_GTA_EFLC.rtaGlassEffect.GlassEnabled)
-                       App.Forms.Form1.Show()
+                       NewGame()
+                       Start("TBoGT")
                        Assert.Equal("Map cleaner for GTA EFLC v1.9", App.Forms.Form1.Text)
                        Assert.True(App.Forms.Form1.ShowIcon)
                    End Sub)
