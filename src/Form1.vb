@@ -91,11 +91,6 @@ Partial Public Class Form1
 
 
         ProgressBarMC.Value = 10
-        My.Computer.FileSystem.RenameFile(rootform.TextBox2.Text, "gtaold.dat")
-        ' The backup is deleted later from TextGamedirectory\common\data\imagesold.txt. That only
-        ' works if TextBox3 points into that folder, and the same holds for TextBox2 and
-        ' gtaold.dat.
-        My.Computer.FileSystem.RenameFile(rootform.TextBox3.Text, "imagesold.txt")
         ProgressBarMC.Value = 20
 
 
@@ -117,8 +112,8 @@ Partial Public Class Form1
         gtadatper.Close()
         ProgressBarMC.Value = 40
 
-        ' The combo box is a DropDownList holding only TBoGT and TLaD. Any other text, including
-        ' nothing selected, takes the TLaD branch.
+        ' The combo box is a DropDownList holding only TBoGT and TLaD. With nothing selected no
+        ' episode files are written.
         If ToolStripComboBox1.Text = "TBoGT" Then 'проверка если TBoGT то
             Form2.ListBox1.Items.Add("//////Clean: TBoGT//////") '/////////////////////////////////////////////////////////////////log
             Contentdat = New StreamWriter(rootform.TextBox1.Text + "\EFLCCleanerfiles\content.dat") 'Записываем content.dat
@@ -147,7 +142,7 @@ Partial Public Class Form1
 
             My.Computer.FileSystem.RenameFile(rootform.TextBox4.Text, "content1.dat")
             My.Computer.FileSystem.MoveFile(rootform.TextBox1.Text + "\EFLCCleanerfiles\content.dat", rootform.TextBox4.Text)
-        Else
+        ElseIf ToolStripComboBox1.Text = "TLaD" Then
             Form2.ListBox1.Items.Add("//////Clean: TLAD//////") '/////////////////////////////////////////////////////////////////log
             ContTLaD = New System.IO.StreamWriter(rootform.TextBox1.Text + "\EFLCCleanerfiles\content2.dat") 'Записываем файлик content2.dat
             For item = 0 To ListBox4.Items.Count - 1
@@ -177,8 +172,8 @@ Partial Public Class Form1
 
         If CleanWaterdatToolStripMenuItem.Checked = True Then
             ' The delete has to come before CopyFile, which throws when the destination exists.
-            ' Cancelling the recycle bin dialog throws here. The method then stops with gta.dat
-            ' and the episode files already replaced.
+            ' Cancelling the recycle bin dialog throws here. The method then stops with only the
+            ' episode files replaced.
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text + _
                                                           "\common\data\water.dat", _
                                                               Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
@@ -276,9 +271,14 @@ Partial Public Class Form1
         End If
         ProgressBarMC.Value = 72
         Form2.ListBox1.Items.Add("//////Clean: Move compilete file//////") '/////////////////////////////////////////////////////////////////log
-        ' These moves come last, after every optional step. If an earlier step throws, gta.dat and
-        ' images.txt are left only under their old names.
+        ' gta.dat and images.txt are renamed to their backups only here, each just before its new
+        ' file moves in, so a step above that throws leaves both in place.
+        ' The backup is deleted later from TextGamedirectory\common\data\imagesold.txt. That only
+        ' works if TextBox3 points into that folder, and the same holds for TextBox2 and
+        ' gtaold.dat.
+        My.Computer.FileSystem.RenameFile(rootform.TextBox2.Text, "gtaold.dat")
         My.Computer.FileSystem.MoveFile(rootform.TextBox1.Text + "\EFLCCleanerfiles\gtaper.dat", rootform.TextBox2.Text)
+        My.Computer.FileSystem.RenameFile(rootform.TextBox3.Text, "imagesold.txt")
         My.Computer.FileSystem.MoveFile(rootform.TextBox1.Text + "\EFLCCleanerfiles\imagesedit.txt", rootform.TextBox3.Text)
         Form2.ListBox1.Items.Add("//////Clean: Delete file 2//////") '/////////////////////////////////////////////////////////////////log
         ' This is shown before the backups are deleted. Each delete below may open its own recycle
@@ -293,7 +293,7 @@ Partial Public Class Form1
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text & "\TBoGT\content1.dat", _
                 Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, _
                Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
-        Else
+        ElseIf ToolStripComboBox1.Text = "TLaD" Then
             My.Computer.FileSystem.DeleteFile(rootform.TextGamedirectory.Text & "\TLaD\common\data\imagesold.txt", _
                 Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, _
                Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
@@ -336,8 +336,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CheckedListBox1_Click(sender As System.Object, e As System.EventArgs) Handles CheckedListBox1.Click
-        ' SelectedIndex is -1 when the click lands on no item. Insert then throws, because the
-        ' position text is converted to an Integer index.
+        ' SelectedIndex is -1 when the click lands on no item. New string and Edit string then
+        ' change nothing, as they do with an empty position.
         Me.PozitionTextbox.Text = CheckedListBox1.SelectedIndex
         Me.TextBoxgtadat.Text = CheckedListBox1.SelectedItem
 
@@ -364,7 +364,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
-
+        ' A bad position, such as empty text when no line was chosen, is ignored.
+        On Error Resume Next
             Me.ListBox3.Items.Insert(PozitionTB2.Text, TextBoximagestxt.Text)
 
 
@@ -372,12 +373,14 @@ Partial Public Class Form1
 
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        On Error Resume Next
         Me.CheckedListBox1.Items.Insert(PozitionTextbox.Text, TextBoxgtadat.Text) '//////////////////////////////////////////////////////////////////////////////////////////////////////////////
 
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         ' The edited line keeps its tick, since Save writes only ticked lines.
+        On Error Resume Next
         Dim ticked As Boolean = Me.CheckedListBox1.GetItemChecked(PozitionTextbox.Text)
         Me.CheckedListBox1.Items(PozitionTextbox.Text) = TextBoxgtadat.Text
         Me.CheckedListBox1.SetItemChecked(PozitionTextbox.Text, ticked)
@@ -464,11 +467,13 @@ Partial Public Class Form1
             Loop
             readepisodes2.Close()
             ListBoxepisodes2.Items.Clear()
-            Dim readepisodes As New StreamReader(rootform.TextGamedirectory.Text & "\TBoGT\common\data\images.txt")
-            Do While readepisodes.Peek > -1
-                ListBoxepisodes2.Items.Add(readepisodes.ReadLine)
-            Loop
-            readepisodes.Close()
+            If System.IO.File.Exists(rootform.TextGamedirectory.Text & "\TBoGT\common\data\images.txt") Then
+                Dim readepisodes As New StreamReader(rootform.TextGamedirectory.Text & "\TBoGT\common\data\images.txt")
+                Do While readepisodes.Peek > -1
+                    ListBoxepisodes2.Items.Add(readepisodes.ReadLine)
+                Loop
+                readepisodes.Close()
+            End If
 
         Else
             ListBox4.Items.Clear()
@@ -479,11 +484,13 @@ Partial Public Class Form1
             readepisodes2.Close()
             ListBoxepisodes2.Items.Clear()
             ' Spelled TLaD, as in the save step, for systems whose paths do not ignore case.
-            Dim readepisodes As New StreamReader(rootform.TextGamedirectory.Text & "\TLaD\common\data\images.txt")
-            Do While readepisodes.Peek > -1
-                ListBoxepisodes2.Items.Add(readepisodes.ReadLine)
-            Loop
-            readepisodes.Close()
+            If System.IO.File.Exists(rootform.TextGamedirectory.Text & "\TLaD\common\data\images.txt") Then
+                Dim readepisodes As New StreamReader(rootform.TextGamedirectory.Text & "\TLaD\common\data\images.txt")
+                Do While readepisodes.Peek > -1
+                    ListBoxepisodes2.Items.Add(readepisodes.ReadLine)
+                Loop
+                readepisodes.Close()
+            End If
         End If
     End Sub
 
@@ -533,7 +540,8 @@ Partial Public Class Form1
 
     Private Sub Button12_Click(sender As System.Object, e As System.EventArgs) Handles Button12.Click
         ' Position equal to Count appends at the end. Anything larger, negative or non-numeric
-        ' throws.
+        ' is ignored.
+        On Error Resume Next
         Me.ListBoxepisodes2.Items.Insert(TextBox5.Text, TextBox2.Text)
     End Sub
 

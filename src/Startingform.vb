@@ -65,6 +65,7 @@ Public Class Startingform
             ' The whole file content becomes the game folder and every later path is built from
             ' it, so the file must hold only the folder path.
             rootform.TextGamedirectory.Text = gamedirectory.ReadToEnd()
+            gamedirectory.Close()
             rootform.TextBox2.Text = rootform.TextGamedirectory.Text & "\common\data\gta.dat"
             rootform.TextBox3.Text = rootform.TextGamedirectory.Text & "\common\data\images.txt"
             rootform.TextBox4.Text = rootform.TextGamedirectory.Text & "\TBoGT\content.dat"
@@ -76,8 +77,8 @@ Public Class Startingform
             '                               FolderBrowserDialog1.ShowDialog
             '/////////////////////////////////////////////////////////////////////////////////////////////////////
             FolderBrowserDialog1.ShowDialog()
-            ' The dialog result is not checked. A wrong or cancelled choice is still saved, and
-            ' the EFLC.exe check below is what stops loading.
+            ' The choice is saved only when it holds EFLC.exe, so a wrong or cancelled one is asked
+            ' for again at the next start. The EFLC.exe check below is what stops loading.
             rootform.TextGamedirectory.Text = FolderBrowserDialog1.SelectedPath
             rootform.TextBox2.Text = rootform.TextGamedirectory.Text & "\common\data\gta.dat"
             rootform.TextBox3.Text = rootform.TextGamedirectory.Text & "\common\data\images.txt"
@@ -89,7 +90,7 @@ Public Class Startingform
                 '                                   Загрузка папки с игрой:
                 '        rootform.TextBox1.Text & "\EFLCCleanerfiles\EFLCDirectory.txt"="rootform.TextGamedirectory.Text"
                 '/////////////////////////////////////////////////////////////////////////////////////////////////////
-                My.Computer.FileSystem.WriteAllText(rootform.TextBox1.Text & "\EFLCCleanerfiles\EFLCDirectory.txt", rootform.TextGamedirectory.Text, False)
+                If System.IO.File.Exists(rootform.TextGamedirectory.Text & "\EFLC.exe") Then My.Computer.FileSystem.WriteAllText(rootform.TextBox1.Text & "\EFLCCleanerfiles\EFLCDirectory.txt", rootform.TextGamedirectory.Text, False)
             Catch ex As Exception
             End Try
         End If
@@ -156,13 +157,14 @@ Public Class Startingform
                         Form1.ListBox4.Items.Add(TBoGTcontent.ReadLine)
                     Loop
                     TBoGTcontent.Close()
-                    ' Only content.dat is checked first. The episode's own images.txt must also
-                    ' exist, or this StreamReader throws FileNotFoundException.
-                    Dim TBoGTimages As New StreamReader(rootform.TextGamedirectory.Text & "\TBoGT\common\data\images.txt")
-                    Do While TBoGTimages.Peek() > -1
-                        Form1.ListBoxepisodes2.Items.Add(TBoGTimages.ReadLine)
-                    Loop
-                    TBoGTimages.Close()
+                    ' The episode's own images.txt is read only when it exists.
+                    If System.IO.File.Exists(rootform.TextGamedirectory.Text & "\TBoGT\common\data\images.txt") Then
+                        Dim TBoGTimages As New StreamReader(rootform.TextGamedirectory.Text & "\TBoGT\common\data\images.txt")
+                        Do While TBoGTimages.Peek() > -1
+                            Form1.ListBoxepisodes2.Items.Add(TBoGTimages.ReadLine)
+                        Loop
+                        TBoGTimages.Close()
+                    End If
                     ' Form1's episode box records which episode's lists were loaded into ListBox4
                     ' and ListBoxepisodes2.
                     Form1.ToolStripComboBox1.Text = "TBoGT"
@@ -186,11 +188,13 @@ Public Class Startingform
                         Form1.ListBox4.Items.Add(TLaDcontent.ReadLine)
                     Loop
                     TLaDcontent.Close()
-                    Dim TLaDimages As New StreamReader(rootform.TextGamedirectory.Text & "\TLaD\common\data\images.txt")
-                    Do While TLaDimages.Peek() > -1
-                        Form1.ListBoxepisodes2.Items.Add(TLaDimages.ReadLine)
-                    Loop
-                    TLaDimages.Close()
+                    If System.IO.File.Exists(rootform.TextGamedirectory.Text & "\TLaD\common\data\images.txt") Then
+                        Dim TLaDimages As New StreamReader(rootform.TextGamedirectory.Text & "\TLaD\common\data\images.txt")
+                        Do While TLaDimages.Peek() > -1
+                            Form1.ListBoxepisodes2.Items.Add(TLaDimages.ReadLine)
+                        Loop
+                        TLaDimages.Close()
+                    End If
                     ' Form1's episode box records which episode's lists were loaded into ListBox4
                     ' and ListBoxepisodes2.
                     Form1.ToolStripComboBox1.Text = "TLaD"

@@ -151,4 +151,23 @@ Public Class EditorTests
                        Assert.True(App.Forms.Form1.ShowIcon)
                    End Sub)
     End Sub
+
+    ' New string (and Edit string) with no line chosen has an empty position: the list stays as it is.
+    <Fact>
+    Public Sub NewStringWithNoLineChosenIsIgnored()
+        OnUiThread(Sub()
+                       NewGame()
+                       Start("TBoGT")
+                       Dim f = App.Forms.Form1
+                       For Each row In {Tuple.Create(f.TextBoxgtadat, f.Button1, DirectCast(f.CheckedListBox1, ListBox)),
+                                        Tuple.Create(f.TextBoxgtadat, f.Button2, DirectCast(f.CheckedListBox1, ListBox)),
+                                        Tuple.Create(f.TextBoximagestxt, f.Button3, f.ListBox3),
+                                        Tuple.Create(f.TextBox2, f.Button12, f.ListBoxepisodes2)}
+                           Dim before = Lines(row.Item3.Items)
+                           row.Item1.Text = "new line"
+                           row.Item2.PerformClick()
+                           Assert.Equal(before, Lines(row.Item3.Items))
+                       Next
+                   End Sub)
+    End Sub
 End Class

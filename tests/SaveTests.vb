@@ -60,4 +60,30 @@ Public Class SaveTests
                        Assert.False(System.IO.File.Exists(Path.Combine(game, "TBoGT", "common", "data", "imagesold.txt")))
                    End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SaveWithNoEpisodeLeavesTheEpisodesAlone()
+        OnUiThread(Sub()
+                       Dim game = NewGame()
+                       Dim before = File.ReadAllText(Path.Combine(game, "TLaD", "content.dat"))
+                       Start(Nothing)
+                       Assert.Equal({"Delete old files", "Complete!"}, Answering(Sub() App.Forms.Form1.ToolStripButton1.PerformClick()))
+                       Assert.Equal(before, File.ReadAllText(Path.Combine(game, "TLaD", "content.dat")))
+                       Assert.NotEmpty(File.ReadAllLines(Path.Combine(game, "TLaD", "common", "data", "images.txt")))
+                   End Sub)
+    End Sub
+
+    ' A step that fails part way, here a missing EFLCCleanerfiles folder, leaves the game's
+    ' gta.dat and images.txt in place.
+    <Fact>
+    Public Sub FailedSaveKeepsGtaDatAndImages()
+        OnUiThread(Sub()
+                       Dim game = NewGame()
+                       Start("TBoGT")
+                       Directory.Delete("EFLCCleanerfiles", True)
+                       Assert.ThrowsAny(Of IOException)(Sub() App.Forms.Form1.ToolStripButton1.PerformClick())
+                       Assert.True(File.Exists(Path.Combine(game, "common", "data", "gta.dat")))
+                       Assert.True(File.Exists(Path.Combine(game, "common", "data", "images.txt")))
+                   End Sub)
+    End Sub
 End Class

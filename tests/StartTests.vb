@@ -50,7 +50,7 @@ Public Class StartTests
                        Dim messages = Answering(Sub() App.Forms.Startingform.Show(),
                                                 Sub(dialog) dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick())
                        Assert.Equal({"Не найден EFLC.exe"}, messages)
-                       Assert.Equal("", File.ReadAllText(Path.Combine("EFLCCleanerfiles", "EFLCDirectory.txt")))
+                       Assert.False(File.Exists(Path.Combine("EFLCCleanerfiles", "EFLCDirectory.txt")))
                        Assert.False(App.Forms.Form1.Visible)
                    End Sub)
     End Sub
